@@ -58,6 +58,8 @@ Public Class 一括作成
     Dim DB_BGM曲数_INT_一括 As Integer                      'データベース登録のBGM曲数
     Dim DB_SE曲数_INT_一括 As Integer                       'データベース登録のSE曲数
     Dim PCM_語尾_一括 As String                                '一括PCM 語尾
+    Dim COM_一括() As String                                '一括コマンド
+    Dim PACH_一括() As String                               '一括パッチ
 
     Dim H_VER_03_STR_SP一括() As String                     '[スーパーマリオブラザーズ]VER番地
     Dim H_SONG_04_STR_SP一括() As String                    '曲数
@@ -323,7 +325,7 @@ Public Class 一括作成
                     If ROMFILE_一括.Length >= &HC8 Then                                                                                             'ファイルの大きさが先頭から200以上ある場合
                         Dim NP_ As Byte()
                         ReDim NP_(&HE)                                                                                                              '実行タイトル名確認のためのArray
-                        For i = &H134 To &H143
+                        For i = &H134 To &H142
                             NP_(i - &H134) = ROMFILE_一括(i)                                                                                        '実行タイトル名確認のための取得
                         Next
                         ' If the header title is the menu string and the file is at least 0x18000
