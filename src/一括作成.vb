@@ -1393,8 +1393,9 @@ Public Class 一括作成
             H4 = DB_ALL曲数_INT_一括
             総曲数_一括 = DB_ALL曲数_INT_一括
         ElseIf RadioButton_BGM.Checked = True Then
-            H4 = DB_BGM曲数_INT_一括
-            総曲数_一括 = DB_BGM曲数_INT_一括
+            ' A title with no BGM is made as SE only (see the BGM option label).
+            H4 = If(DB_BGM曲数_INT_一括 = 0, DB_SE曲数_INT_一括, DB_BGM曲数_INT_一括)
+            総曲数_一括 = H4
         End If
         GBS_CREAT_FILE_一括(3) = ST2_INT1(H_VER_03_STR_一括(Song), 0, 2)                                         'ヘッダー(VER番地)
         GBS_CREAT_FILE_一括(4) = H4                                                                       'ヘッダー(曲数)

@@ -11,6 +11,25 @@ Friend Module 試験用
         Return B
     End Function
 
+    Friend Function 画像A() As Byte()
+        Return 画像(&H8000)
+    End Function
+
+    Friend Function 画像B() As Byte()
+        Return 画像(&H8000, True)
+    End Function
+
+    Friend Function 画像C() As Byte()
+        Return 画像(&H10000)
+    End Function
+
+    ' The NP menu image: only &H14000-&H17FFF is checksummed.
+    Friend Function 画像D() As Byte()
+        Dim B = 画像(&H18000)
+        System.Text.Encoding.ASCII.GetBytes("NP M-MENU  MENU").CopyTo(B, &H134)
+        Return B
+    End Function
+
     ' Writes the files into a new source folder, sets an empty destination folder, lets 設定 choose
     ' the options, and clicks 一括作成.
     Friend Function 一括実行(ファイル As Dictionary(Of String, Byte()), Optional 設定 As Action(Of 一括作成) = Nothing) As 一括作成
@@ -32,6 +51,16 @@ Friend Module 試験用
 
     Friend Function 作成ファイル(F As 一括作成, 名前 As String) As Byte()
         Return File.ReadAllBytes(Path.Combine(F.TextBox_フォルダ先.Text, 名前 & ".gbs"))
+    End Function
+
+    ' The names of the files written, sorted.
+    Friend Function 作成名(F As 一括作成) As String()
+        Return Directory.GetFiles(F.TextBox_フォルダ先.Text).Select(Function(n) Path.GetFileName(n)).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray()
+    End Function
+
+    ' A 31-byte Shift-JIS header field.
+    Friend Function 欄(G As Byte(), 開始 As Integer) As String
+        Return System.Text.Encoding.GetEncoding(932).GetString(G, 開始, 31).TrimEnd(ChrW(0))
     End Function
 
     Friend Function 行(L As ListView) As String()
