@@ -1,3 +1,6 @@
+' The forms run on one thread: no two tests at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Sample images and a run of 一括作成 as a user makes it: folders in the two boxes, then 一括作成.
 ''' </summary>
