@@ -41,8 +41,9 @@ Module 共通
             Case "C"
                 Array.Copy(ROM, 開始, GBS, Convert.ToInt32(P(3), 16), 終了 - 開始 + 1)
             Case "X"
+                Dim 値 As Byte = ST2_INT1(P(3), 0, P(3).Length)
                 For i = 開始 To 終了
-                    GBS(i) = ST2_INT1(P(3), 0, P(3).Length)
+                    GBS(i) = 値
                 Next
         End Select
     End Sub
