@@ -325,7 +325,7 @@ Public Class 一括作成
                     If ROMFILE_一括.Length >= &HC8 Then                                                                                             'ファイルの大きさが先頭から200以上ある場合
                         Dim NP_ As Byte()
                         ReDim NP_(&HE)                                                                                                              '実行タイトル名確認のためのArray
-                        For i = &H134 To &H142
+                        For i = &H134 To Math.Min(&H142, ROMFILE_一括.Length - 1)
                             NP_(i - &H134) = ROMFILE_一括(i)                                                                                        '実行タイトル名確認のための取得
                         Next
                         ' If the header title is the menu string and the file is at least 0x18000
@@ -422,8 +422,8 @@ Public Class 一括作成
                 End If
                 'ファイル数取得
                 ファイル数 = System.IO.Directory.GetFiles(FOL_DIR先, "*", System.IO.SearchOption.TopDirectoryOnly).Length                            'ファイル数取得
-                ' Each new name is compared with the outputs already written in this run. An exact
-                ' match skips the file as a duplicate.
+                ' Each new name is compared with the outputs already written in this run. A match in
+                ' any letter case skips the file as a duplicate.
                 If ファイル数 > 0 Then
                     Dim W_File() As String                                                                                                        '作成先のファイル名取得
                     W_File = System.IO.Directory.GetFiles(FOL_DIR先, "*", System.IO.SearchOption.AllDirectories)                                  '作成先のファイル名取得
@@ -432,7 +432,7 @@ Public Class 一括作成
                     For F1_Counter = 0 To ファイル数 - 1
                         Dim FIL_NNN As String = Path.GetFileNameWithoutExtension(W_File(F1_Counter))                                               'ファイル名のみ取得
                         Q = S
-                        If FIL_NNN = Q Then
+                        If String.Equals(FIL_NNN, Q, StringComparison.OrdinalIgnoreCase) Then
                             DC_Str = DC_Str + 1
                             ReDim Preserve LISTFILENAME_D(DC_Str - 1)
                             LISTFILENAME_D(DC_Str - 1) = "\" & FOND & "\" & FN
@@ -1659,7 +1659,9 @@ Public Class 一括作成
         sf.Alignment = StringAlignment.Near
         sf.LineAlignment = StringAlignment.Center
         '項目の描画
-        e.Graphics.DrawString(ComboBox_ファイル語尾_曲数.Items(e.Index).ToString(), e.Font, foreBrush, e.Bounds, StringFormat.GenericDefault)
+        e.Graphics.DrawString(ComboBox_ファイル語尾_曲数.Items(e.Index).ToString(), e.Font, foreBrush, e.Bounds, sf)
+        foreBrush.Dispose()
+        sf.Dispose()
         'フォーカス枠の描画
         e.DrawFocusRectangle()
     End Sub

@@ -222,6 +222,7 @@ Public Class 保存設定
             Me.TextBox_フォルダ名.ScrollToCaret()
 
         End If
+        fbd.Dispose()
 
     End Sub
 
@@ -267,7 +268,9 @@ Public Class 保存設定
             sf.Alignment = StringAlignment.Near
             sf.LineAlignment = StringAlignment.Center
             ' With OwnerDrawFixed, item text appears only through this call.
-            e.Graphics.DrawString(Me.ComboBox_ファイル語尾_曲数.Items(e.Index).ToString, e.Font, b, e.Bounds, StringFormat.GenericDefault)
+            e.Graphics.DrawString(Me.ComboBox_ファイル語尾_曲数.Items(e.Index).ToString, e.Font, b, e.Bounds, sf)
+            b.Dispose()
+            sf.Dispose()
             'フォーカスのある項目の場合、フォーカス枠を描画する
             e.DrawFocusRectangle()
         End If

@@ -140,23 +140,24 @@ Public Class 一括作成Tests
     End Sub
 
     <Fact>
-    Public Sub 短いファイルと表にない画像は不一致_同じ名前は重複_ほかのファイルは数えるだけ()
+    Public Sub 短いファイルと表にない画像は不一致_大文字小文字だけ違う名前も重複_ほかのファイルは数えるだけ()
+        ' mid.gb passes the 200-byte rule but ends before the header title at &H134-&H142.
         Dim F = 一括実行(New Dictionary(Of String, Byte()) From {
-            {"A.gb", 画像A()}, {"short.gb", New Byte(9) {}}, {"unknown.gbc", New Byte(999) {}}, {"readme.txt", 画像A()},
-            {Path.Combine("sub", "A.gb"), 画像A()}})
+            {"A.gb", 画像A()}, {"short.gb", New Byte(9) {}}, {"mid.gb", New Byte(249) {}}, {"unknown.gbc", New Byte(999) {}},
+            {"readme.txt", 画像A()}, {Path.Combine("sub", "A.gb"), 画像A()}, {Path.Combine("sub", "a.gb"), 画像A()}})
         Dim 元 = Path.GetFileName(F.TextBox_フォルダ元.Text)
         Assert.Equal({"A.gbs"}, 作成名(F))
-        Assert.Equal({"総ファイル数  : 5", "GBファイル数  : 3", "GBCファイル数 : 1", "", "作成OK        : 1", "作成OK分割    : 0",
-                      "作成NG", "  DB不一致    : 2", "  重複        : 1"}, 行(F.ListView_ログ))
-        Assert.Equal({"\" & 元 & "\short.gb", "\" & 元 & "\unknown.gbc"}, 行(F.ListView_DB不一致).OrderBy(Function(n) n, StringComparer.Ordinal))
-        Assert.Equal({"\sub\A.gb"}, 行(F.ListView_重複))
+        Assert.Equal({"総ファイル数  : 7", "GBファイル数  : 5", "GBCファイル数 : 1", "", "作成OK        : 1", "作成OK分割    : 0",
+                      "作成NG", "  DB不一致    : 3", "  重複        : 2"}, 行(F.ListView_ログ))
+        Assert.Equal({"\" & 元 & "\mid.gb", "\" & 元 & "\short.gb", "\" & 元 & "\unknown.gbc"}, 行(F.ListView_DB不一致).OrderBy(Function(n) n, StringComparer.Ordinal))
+        Assert.Equal({"\sub\A.gb", "\sub\a.gb"}, 行(F.ListView_重複).OrderBy(Function(n) n, StringComparer.Ordinal))
         ' コピー(クリップボード): the log as it is, the other two lists under their heading.
         F.ログコピーToolStripMenuItem.PerformClick()
         Assert.Equal(String.Join(vbCrLf, 行(F.ListView_ログ)) & vbCrLf, Clipboard.GetText())
         F.コピークリップボードToolStripMenuItem.PerformClick()
         Assert.Equal("データベース不一致ファイル" & vbCrLf & vbCrLf & String.Join(vbCrLf, 行(F.ListView_DB不一致)) & vbCrLf, Clipboard.GetText())
         F.コピークリップボードToolStripMenuItem1.PerformClick()
-        Assert.Equal("重複ファイル" & vbCrLf & vbCrLf & "\sub\A.gb" & vbCrLf, Clipboard.GetText())
+        Assert.Equal("重複ファイル" & vbCrLf & vbCrLf & String.Join(vbCrLf, 行(F.ListView_重複)) & vbCrLf, Clipboard.GetText())
         F.Close()
     End Sub
 End Class
