@@ -99,7 +99,7 @@ Public Class 一括作成
     '-------------------------------------------------------------------------------
     Private Sub 一括作成_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The item order matters. Index 0 means the total count and index 1 means separate BGM and
-        ' SE counts, as read at 987 and 1074.
+        ' SE counts, as the count suffixes in Button_一括変換_Click read them.
         ComboBox_ファイル語尾_曲数.Items.Add("ALL数")                                       'データを入力
         ComboBox_ファイル語尾_曲数.Items.Add("BGM数/SE数")                                  'データを入力
         ComboBox_ファイル語尾_曲数.SelectedIndex = 0                                        '初期表示位置の変更
@@ -259,7 +259,7 @@ Public Class 一括作成
             MsgBox("「作成先フォルダ」が存在しません。", MsgBoxStyle.Exclamation, "作成先フォルダエラー2")
             Exit Sub
         End If
-        ' Only top-level files are checked, so subfolders are allowed. The duplicate check at 1010
+        ' Only top-level files are checked, so subfolders are allowed. The duplicate check below
         ' assumes the only files present are ones this run has written.
         If System.IO.Directory.GetFiles(FOL_DIR先).Length > 0 Then
             MsgBox("「作成先フォルダ」にファイルが存在します。" & vbCrLf &
@@ -289,8 +289,8 @@ Public Class 一括作成
         ListView_DB不一致.Items.Clear()                                                                                                             'ログリストクリア
         ListView_重複.Items.Clear()                                                                                                                 'ログリストクリア
         TabControl1.SelectedIndex = 0
-        ' DoEvents at 845 and 2036 lets clicks through during the run. Disabling the group stops a
-        ' second run from starting inside this one.
+        ' DoEvents in ROM読込 and プログレスバー設定2 lets clicks through during the run. Disabling
+        ' the group stops a second run from starting inside this one.
         GroupBox_一括作成.Enabled = False
 
         LIST_MSG(ListView_ログ, "総ファイル数  : " & ALL_FILE_COUNT)                                                          '総ファイル数をログへ加える
@@ -541,7 +541,7 @@ Public Class 一括作成
 
         Next
         プログレスバー設定3()
-        ' Removes the "作成中・・・" line added at 908. That line is always the last entry, because at
+        ' Removes the "作成中・・・" line added before the loop. That line is always the last entry, because at
         ' least five lines are added before the loop.
         Dim itemno As Integer = ListView_ログ.Items.Count - 1
         Dim item As New ListViewItem
@@ -586,7 +586,7 @@ Public Class 一括作成
         ' Reset on every call so that commands and patches from the previous image are never
         ' replayed on this one.
         COM_一括 = New String(0) {}                                                                                                                                             'データベース固定コマンド
-        ' This single empty element is what COM_PACH_HEAD checks at 1858 to mean "no patch".
+        ' This single empty element is what COM_PACH_HEAD checks to mean "no patch".
         PACH_一括 = New String(0) {}                                                                                                                                            'データベース固定パッチ
 
         While Not IsNothing(LINE_STR)
@@ -655,7 +655,7 @@ Public Class 一括作成
             H_COM = BD_A(28)
             H_PACH = BD_A(29)
             ' Only rows marked "〇" in column 1 take part in the main lookup. The split table read
-            ' at 1567 has no such filter.
+            ' by データベース_GBS_SP一括 has no such filter.
             If H_ID = "〇" Then
 
                 ' A match on any of the four CRC columns counts. The comparison is exact text, so
@@ -717,7 +717,7 @@ Public Class 一括作成
                         DB_SE曲数_INT_一括 = Convert.ToInt32(H_SE, 16)                                                                              'データベース登録のSE曲数
 
                         ' The main table writes combined PCM codes with a slash ("B/S"). The split
-                        ' table writes them without one ("BS", see 1620). Each Select matches only
+                        ' table writes them without one ("BS", see データベース_GBS_SP一括). Each Select matches only
                         ' its own table's spelling.
                         Select Case H_PCM
                             Case "B"
@@ -745,7 +745,7 @@ Public Class 一括作成
                         Dim SIBOU As Integer = 0
                         Dim A As Integer = 0
                         ' If the command column is shorter than 3 characters this loop does not
-                        ' run. COM_一括 then keeps only the single empty element created at 1152.
+                        ' run. COM_一括 then keeps only the single empty element created above.
                         For i = 0 To LL - 3
                             ' A separator is a C or X with a space on each side, and each space
                             ' may be ASCII or full-width. For example "C 00 X 11" splits into "C
@@ -877,7 +877,7 @@ Public Class 一括作成
 
                                 If Not H_PACH = "" Then
                                     ' Each row adds at most one patch. The first one found
-                                    ' replaces the empty element created at 1153.
+                                    ' replaces the empty element created above.
                                     ReDim Preserve PACH_一括(L_NO3)
                                     PACH_一括(L_NO3) = H_PACH
                                     L_NO3 = L_NO3 + 1
@@ -948,7 +948,7 @@ Public Class 一括作成
     Public Sub 配列初期化_SP()
         ' Every split array has 20 slots (0 to 設定値1_SP一括), so one title can have at most 20 split
         ' files. Re-creating the arrays also sets the command and patch counts back to 0, which
-        ' the increments at 1768 and 1781 rely on.
+        ' the increments in データベース_GBS_SP一括 rely on.
         ReDim H_VER_03_STR_SP一括(設定値1_SP一括)
         ReDim H_SONG_04_STR_SP一括(設定値1_SP一括)
         ReDim H_STRAT_05_STR_SP一括(設定値1_SP一括)
@@ -1019,7 +1019,7 @@ Public Class 一括作成
 
             ' The split table uses a different column order from the main table. CRCs are in
             ' columns 1-4, the file count is in 6, and the sound address (26) and size (27) are
-            ' swapped compared with 1215-1216. Copying a column index between the two readers
+            ' swapped compared with the main table. Copying a column index between the two readers
             ' would swap size and address.
             BD_A = LINE_STR.Split(vbTab)
             H_ID = BD_A(0)
@@ -1387,7 +1387,7 @@ Public Class 一括作成
         Dim Song As Integer = 0
 
         ' The song count in byte 4 follows the ALL/BGM choice. 総曲数_一括 is set here and is read
-        ' later by the [曲数] filename suffix at 988.
+        ' later by the [曲数] filename suffix in Button_一括変換_Click.
         Dim H4 As Integer
         If RadioButton_ALL.Checked = True Then
             H4 = DB_ALL曲数_INT_一括
@@ -1446,7 +1446,7 @@ Public Class 一括作成
         Dim ARTIST_B() As Byte
         Dim ARTIST_S As String                                                                                   'アーティスト
         ' Main files always use this fixed artist text. Split files take column 9 of the split
-        ' table instead (1992).
+        ' table instead (ヘッダ_SP_OP).
         ARTIST_S = "<?>"
         ARTIST_B = System.Text.Encoding.GetEncoding(932).GetBytes(ARTIST_S)
         ReDim Preserve ARTIST_B(30)
@@ -1629,8 +1629,8 @@ Public Class 一括作成
     End Sub
 
     ''' <summary>
-    ''' The BGM suffix at 976 also requires RadioButton_BGM, so this box only has an effect in BGM
-    ''' mode.
+    ''' The [BGM] suffix in Button_一括変換_Click also requires RadioButton_BGM, so this box only
+    ''' has an effect in BGM mode.
     ''' </summary>
     Private Sub RadioButton_BGM_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton_BGM.CheckedChanged
         If RadioButton_BGM.Checked = True Then
@@ -1667,7 +1667,7 @@ Public Class 一括作成
     End Sub
 
     ''' <summary>
-    ''' The example text matches the two suffix formats built at 988 and 997.
+    ''' The example text matches the two suffix formats built in Button_一括変換_Click.
     ''' </summary>
     Private Sub ComboBox_ファイル語尾_曲数_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_ファイル語尾_曲数.SelectedIndexChanged
         If ComboBox_ファイル語尾_曲数.SelectedIndex = 0 Then
