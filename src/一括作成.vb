@@ -130,7 +130,7 @@ Public Class 一括作成
     '-------------------------------------------------------------------------------
     ' 元参照ボタン
     '-------------------------------------------------------------------------------
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button_参照元.Click
+    Private Sub Button_参照元_Click(sender As Object, e As EventArgs) Handles Button_参照元.Click
         With New FolderBrowserDialog
             .Description = "GB/GBCファイルがあるフォルダを指定してください。"
             .RootFolder = Environment.SpecialFolder.Desktop
@@ -178,7 +178,7 @@ Public Class 一括作成
     '-------------------------------------------------------------------------------
     ' 先参照ボタン
     '-------------------------------------------------------------------------------
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button_参照先.Click
+    Private Sub Button_参照先_Click(sender As Object, e As EventArgs) Handles Button_参照先.Click
         With New FolderBrowserDialog
             .Description = "作成ファイルを保存する空のフォルダを指定してください。"
             .RootFolder = Environment.SpecialFolder.Desktop
@@ -1591,7 +1591,7 @@ Public Class 一括作成
         Return P
     End Function
 
-    Private Sub ログコピークリップボードToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ログコピーToolStripMenuItem.Click
+    Private Sub ログコピーToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ログコピーToolStripMenuItem.Click
         リストコピー(ListView_ログ, 1)
     End Sub
 

@@ -6,7 +6,7 @@
 Public Class 保存設定
 
     '保存設定表示
-    Private Sub Form6_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub 保存設定_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         'ファイル語尾コンボボックス
         Me.ComboBox_ファイル語尾_曲数.Items.Add("ALL数")
