@@ -600,9 +600,9 @@ Public Class 一括作成
             Dim H_NO As String
             Dim H_NAME0 As String
             Dim H_NAME As String
-            Dim H_MAKER As String
+            Dim H_DATE As String
             Dim H_PCM As String
-            Dim H_ORI As String
+            Dim H_MAKER As String
             Dim H_ORI2 As String
             Dim H_FILE As String
             Dim H_ALL As String
@@ -631,8 +631,8 @@ Public Class 一括作成
             H_CRC_E = BD_A(4)
             H_CRC_G2 = BD_A(5)
             H_NAME = BD_A(6)
-            H_MAKER = BD_A(7)
-            H_ORI = BD_A(8)
+            H_DATE = BD_A(7)
+            H_MAKER = BD_A(8)
             H_PCM = BD_A(9)
             H_FILE = BD_A(10)
             H_ORI2 = BD_A(11)
@@ -697,20 +697,20 @@ Public Class 一括作成
                         H_TITLE_STR_一括 = H_NAME                                                                                                'タイトル名の各種確定
                         'コピーライト名の各種確定
                         If RadioButton_コピーライト1.Checked = True Then
-                            H_COPYRIGHT_STR_一括 = H_MAKER
+                            H_COPYRIGHT_STR_一括 = H_DATE
                         ElseIf RadioButton_コピーライト2.Checked = True Then
                             ' Options 2 and 4 keep the first four characters of column 7. That is
                             ' the YYYY part of "YYYY/MM/DD" shown on the option labels. This
                             ' column must then have at least 4 characters, or Substring throws.
-                            H_COPYRIGHT_STR_一括 = H_MAKER.Substring(0, 4)
+                            H_COPYRIGHT_STR_一括 = H_DATE.Substring(0, 4)
                         ElseIf RadioButton_コピーライト3.Checked = True Then
-                            H_COPYRIGHT_STR_一括 = "(C) " & H_MAKER
+                            H_COPYRIGHT_STR_一括 = "(C) " & H_DATE
                         ElseIf RadioButton_コピーライト4.Checked = True Then
-                            H_COPYRIGHT_STR_一括 = "(C) " & H_MAKER.Substring(0, 4)
+                            H_COPYRIGHT_STR_一括 = "(C) " & H_DATE.Substring(0, 4)
                         End If
                         ' Column 8 is always added after a space, whichever option is chosen, so
                         ' "YYYY/MM/DD" with option 4 becomes "(C) YYYY " followed by column 8.
-                        H_COPYRIGHT_STR_一括 = H_COPYRIGHT_STR_一括 & " " & H_ORI
+                        H_COPYRIGHT_STR_一括 = H_COPYRIGHT_STR_一括 & " " & H_MAKER
                         ' Song counts are stored in hex, so "1E" gives 30.
                         DB_ALL曲数_INT_一括 = Convert.ToInt32(H_ALL, 16)                                                                            'データベース登録の全曲数
                         DB_BGM曲数_INT_一括 = Convert.ToInt32(H_BGM, 16)                                                                            'データベース登録のBGM曲数
@@ -801,15 +801,15 @@ Public Class 一括作成
                         H_TITLE_STR_一括 = H_NAME                                                                                                   'タイトル名の各種確定
                         'コピーライト名の各種確定
                         If RadioButton_コピーライト1.Checked = True Then
-                            H_COPYRIGHT_STR_一括 = H_MAKER
+                            H_COPYRIGHT_STR_一括 = H_DATE
                         ElseIf RadioButton_コピーライト2.Checked = True Then
-                            H_COPYRIGHT_STR_一括 = H_MAKER.Substring(0, 4)
+                            H_COPYRIGHT_STR_一括 = H_DATE.Substring(0, 4)
                         ElseIf RadioButton_コピーライト3.Checked = True Then
-                            H_COPYRIGHT_STR_一括 = "(C) " & H_MAKER
+                            H_COPYRIGHT_STR_一括 = "(C) " & H_DATE
                         ElseIf RadioButton_コピーライト4.Checked = True Then
-                            H_COPYRIGHT_STR_一括 = "(C) " & H_MAKER.Substring(0, 4)
+                            H_COPYRIGHT_STR_一括 = "(C) " & H_DATE.Substring(0, 4)
                         End If
-                        H_COPYRIGHT_STR_一括 = H_COPYRIGHT_STR_一括 & " " & H_ORI
+                        H_COPYRIGHT_STR_一括 = H_COPYRIGHT_STR_一括 & " " & H_MAKER
                         DB_ALL曲数_INT_一括 = Convert.ToInt32(H_ALL, 16)                                                                            'データベース登録の全曲数
                         DB_BGM曲数_INT_一括 = Convert.ToInt32(H_BGM, 16)                                                                            'データベース登録のBGM曲数
                         DB_SE曲数_INT_一括 = Convert.ToInt32(H_SE, 16)                                                                              'データベース登録のSE曲数
@@ -899,8 +899,8 @@ Public Class 一括作成
                                 H_CRC_E = BD_A1(4)
                                 H_CRC_G2 = BD_A1(5)
                                 H_NAME = BD_A1(6)
-                                H_MAKER = BD_A1(7)
-                                H_ORI = BD_A1(8)
+                                H_DATE = BD_A1(7)
+                                H_MAKER = BD_A1(8)
                                 H_PCM = BD_A1(9)
                                 H_FILE = BD_A1(10)
                                 H_ORI2 = BD_A1(11)
@@ -996,9 +996,9 @@ Public Class 一括作成
             Dim H_NAME0 As String
             Dim H_NAME As String
             Dim H_ARTIST As String
-            Dim H_MAKER As String
+            Dim H_DATE As String
             Dim H_PCM As String
-            Dim H_ORI As String
+            Dim H_MAKER As String
             Dim H_FILE As String
             Dim H_ALL As String
             Dim H_BGM As String
@@ -1032,8 +1032,8 @@ Public Class 一括作成
             H_NAME0 = BD_A(7)
             H_NAME = BD_A(8)
             H_ARTIST = BD_A(9)
-            H_MAKER = BD_A(10)
-            H_ORI = BD_A(11)
+            H_DATE = BD_A(10)
+            H_MAKER = BD_A(11)
             H_NO = BD_A(12)
             H_PCM = BD_A(13)
             H_ALL = BD_A(14)
@@ -1084,15 +1084,15 @@ Public Class 一括作成
 
                         'コピーライト名の各種確定
                         If RadioButton_コピーライト1.Checked = True Then
-                            H_COPYRIGHT_STR_SP一括(F1_Counter) = H_MAKER
+                            H_COPYRIGHT_STR_SP一括(F1_Counter) = H_DATE
                         ElseIf RadioButton_コピーライト2.Checked = True Then
-                            H_COPYRIGHT_STR_SP一括(F1_Counter) = H_MAKER.Substring(0, 4)
+                            H_COPYRIGHT_STR_SP一括(F1_Counter) = H_DATE.Substring(0, 4)
                         ElseIf RadioButton_コピーライト3.Checked = True Then
-                            H_COPYRIGHT_STR_SP一括(F1_Counter) = "(C) " & H_MAKER
+                            H_COPYRIGHT_STR_SP一括(F1_Counter) = "(C) " & H_DATE
                         ElseIf RadioButton_コピーライト4.Checked = True Then
-                            H_COPYRIGHT_STR_SP一括(F1_Counter) = "(C) " & H_MAKER.Substring(0, 4)
+                            H_COPYRIGHT_STR_SP一括(F1_Counter) = "(C) " & H_DATE.Substring(0, 4)
                         End If
-                        H_COPYRIGHT_STR_SP一括(F1_Counter) = H_COPYRIGHT_STR_SP一括(F1_Counter) & " " & H_ORI
+                        H_COPYRIGHT_STR_SP一括(F1_Counter) = H_COPYRIGHT_STR_SP一括(F1_Counter) & " " & H_MAKER
 
                         ファイル名_STR_SP一括(F1_Counter) = H_NAME0                                                                               'ファイル名の初期化
 
@@ -1166,8 +1166,8 @@ Public Class 一括作成
                             H_NAME0 = BD_A1(7)
                             H_NAME = BD_A1(8)
                             H_ARTIST = BD_A1(9)
-                            H_MAKER = BD_A1(10)
-                            H_ORI = BD_A1(11)
+                            H_DATE = BD_A1(10)
+                            H_MAKER = BD_A1(11)
                             H_NO = BD_A1(12)
                             H_PCM = BD_A1(13)
                             H_ALL = BD_A1(14)
@@ -1207,15 +1207,15 @@ Public Class 一括作成
 
                         'コピーライト名の各種確定
                         If RadioButton_コピーライト1.Checked = True Then
-                            H_COPYRIGHT_STR_SP一括(F1_Counter) = H_MAKER
+                            H_COPYRIGHT_STR_SP一括(F1_Counter) = H_DATE
                         ElseIf RadioButton_コピーライト2.Checked = True Then
-                            H_COPYRIGHT_STR_SP一括(F1_Counter) = H_MAKER.Substring(0, 4)
+                            H_COPYRIGHT_STR_SP一括(F1_Counter) = H_DATE.Substring(0, 4)
                         ElseIf RadioButton_コピーライト3.Checked = True Then
-                            H_COPYRIGHT_STR_SP一括(F1_Counter) = "(C) " & H_MAKER
+                            H_COPYRIGHT_STR_SP一括(F1_Counter) = "(C) " & H_DATE
                         ElseIf RadioButton_コピーライト4.Checked = True Then
-                            H_COPYRIGHT_STR_SP一括(F1_Counter) = "(C) " & H_MAKER.Substring(0, 4)
+                            H_COPYRIGHT_STR_SP一括(F1_Counter) = "(C) " & H_DATE.Substring(0, 4)
                         End If
-                        H_COPYRIGHT_STR_SP一括(F1_Counter) = H_COPYRIGHT_STR_SP一括(F1_Counter) & " " & H_ORI
+                        H_COPYRIGHT_STR_SP一括(F1_Counter) = H_COPYRIGHT_STR_SP一括(F1_Counter) & " " & H_MAKER
 
                         ファイル名_STR_SP一括(F1_Counter) = H_NAME0
                         SOUND_ADD_STR_SP一括(F1_Counter) = H_SOUADD
@@ -1308,8 +1308,8 @@ Public Class 一括作成
                                 H_NAME0 = BD_A1(7)
                                 H_NAME = BD_A1(8)
                                 H_ARTIST = BD_A1(9)
-                                H_MAKER = BD_A1(10)
-                                H_ORI = BD_A1(11)
+                                H_DATE = BD_A1(10)
+                                H_MAKER = BD_A1(11)
                                 H_NO = BD_A1(12)
                                 H_PCM = BD_A1(13)
                                 H_ALL = BD_A1(14)
