@@ -91,8 +91,8 @@ Public Class 一括作成
     ''' 19 is the highest split-file index (20 files). 20 is the highest command or patch index per
     ''' file (21 entries).
     ''' </summary>
-    Dim 設定値1_SP一括 As Integer = 19
-    Dim 設定値2_SP一括 As Integer = 20
+    Dim 分割上限_SP一括 As Integer = 19
+    Dim コマンド上限_SP一括 As Integer = 20
     Dim 総曲数_一括 As Integer                              '一括作成の総曲数
     '-------------------------------------------------------------------------------
     ' 一括作成 ロード
@@ -477,7 +477,7 @@ Public Class 一括作成
 
                         Dim FILE_NAME_SS() As String                                                                                                    'ファイル名作成
                         ' Room for 20 names, matching the split array size.
-                        ReDim FILE_NAME_SS(設定値1_SP一括)
+                        ReDim FILE_NAME_SS(分割上限_SP一括)
                         For i = 0 To ファイル数_INT_SP一括 - 1
                             If RadioButton_ファイル名.Checked = True Then
                                 ' The split number starts at 1. Because the name then ends in "]",
@@ -946,32 +946,32 @@ Public Class 一括作成
     ' 一括作成 スーパーマリオデータベース場所初期化
     '-------------------------------------------------------------------------------
     Public Sub 配列初期化_SP()
-        ' Every split array has 20 slots (0 to 設定値1_SP一括), so one title can have at most 20 split
+        ' Every split array has 20 slots (0 to 分割上限_SP一括), so one title can have at most 20 split
         ' files. Re-creating the arrays also sets the command and patch counts back to 0, which
         ' the increments in データベース_GBS_SP一括 rely on.
-        ReDim H_VER_03_STR_SP一括(設定値1_SP一括)
-        ReDim H_SONG_04_STR_SP一括(設定値1_SP一括)
-        ReDim H_STRAT_05_STR_SP一括(設定値1_SP一括)
-        ReDim H_LOAD_0607_STR_SP一括(設定値1_SP一括)
-        ReDim H_INIT_0809_STR_SP一括(設定値1_SP一括)
-        ReDim H_PLAY_0A0B_STR_SP一括(設定値1_SP一括)
-        ReDim H_STAC_0C0D_STR_SP一括(設定値1_SP一括)
-        ReDim H_TIME_M_0E_STR_SP一括(設定値1_SP一括)
-        ReDim H_TIME_C_0F_STR_SP一括(設定値1_SP一括)
-        ReDim H_TITLE_STR_SP一括(設定値1_SP一括)
-        ReDim H_ARTIST_STR_SP一括(設定値1_SP一括)
-        ReDim H_COPYRIGHT_STR_SP一括(設定値1_SP一括)
-        ReDim SOUND_ADD_STR_SP一括(設定値1_SP一括)
-        ReDim GBS_SIZE_STR_SP一括(設定値1_SP一括)
-        ReDim ファイル名_STR_SP一括(設定値1_SP一括)
-        ReDim DB_ALL曲数_INT_SP一括(設定値1_SP一括)
-        ReDim DB_BGM曲数_INT_SP一括(設定値1_SP一括)
-        ReDim DB_SE曲数_INT_SP一括(設定値1_SP一括)
-        ReDim COM_SP一括(設定値1_SP一括, 設定値2_SP一括)
-        ReDim COM数_SP一括(設定値1_SP一括)
-        ReDim PACH_SP一括(設定値1_SP一括, 設定値2_SP一括)
-        ReDim PACH数_SP一括(設定値1_SP一括)
-        ReDim PCM_語尾_SP一括(設定値1_SP一括)
+        ReDim H_VER_03_STR_SP一括(分割上限_SP一括)
+        ReDim H_SONG_04_STR_SP一括(分割上限_SP一括)
+        ReDim H_STRAT_05_STR_SP一括(分割上限_SP一括)
+        ReDim H_LOAD_0607_STR_SP一括(分割上限_SP一括)
+        ReDim H_INIT_0809_STR_SP一括(分割上限_SP一括)
+        ReDim H_PLAY_0A0B_STR_SP一括(分割上限_SP一括)
+        ReDim H_STAC_0C0D_STR_SP一括(分割上限_SP一括)
+        ReDim H_TIME_M_0E_STR_SP一括(分割上限_SP一括)
+        ReDim H_TIME_C_0F_STR_SP一括(分割上限_SP一括)
+        ReDim H_TITLE_STR_SP一括(分割上限_SP一括)
+        ReDim H_ARTIST_STR_SP一括(分割上限_SP一括)
+        ReDim H_COPYRIGHT_STR_SP一括(分割上限_SP一括)
+        ReDim SOUND_ADD_STR_SP一括(分割上限_SP一括)
+        ReDim GBS_SIZE_STR_SP一括(分割上限_SP一括)
+        ReDim ファイル名_STR_SP一括(分割上限_SP一括)
+        ReDim DB_ALL曲数_INT_SP一括(分割上限_SP一括)
+        ReDim DB_BGM曲数_INT_SP一括(分割上限_SP一括)
+        ReDim DB_SE曲数_INT_SP一括(分割上限_SP一括)
+        ReDim COM_SP一括(分割上限_SP一括, コマンド上限_SP一括)
+        ReDim COM数_SP一括(分割上限_SP一括)
+        ReDim PACH_SP一括(分割上限_SP一括, コマンド上限_SP一括)
+        ReDim PACH数_SP一括(分割上限_SP一括)
+        ReDim PCM_語尾_SP一括(分割上限_SP一括)
 
     End Sub
     '-------------------------------------------------------------------------------
@@ -1268,7 +1268,7 @@ Public Class 一括作成
                                             ' L_NO2 and COM数_SP一括 grow together, so the count
                                             ' always matches the filled entries. The second
                                             ' dimension allows at most 21 commands per file
-                                            ' (indices 0 to 設定値2_SP一括).
+                                            ' (indices 0 to コマンド上限_SP一括).
                                             COM_SP一括(F1_Counter, L_NO2) = Trim(H_COM.Substring(SIBOU, i - SIBOU + 1))
                                             L_NO2 = L_NO2 + 1
                                             SIBOU = i + 1
