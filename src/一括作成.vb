@@ -427,12 +427,9 @@ Public Class 一括作成
                 If ファイル数 > 0 Then
                     Dim W_File() As String                                                                                                        '作成先のファイル名取得
                     W_File = System.IO.Directory.GetFiles(FOL_DIR先, "*", System.IO.SearchOption.AllDirectories)                                  '作成先のファイル名取得
-                    Dim Q As String
-                    Q = ""
                     For F1_Counter = 0 To ファイル数 - 1
                         Dim FIL_NNN As String = Path.GetFileNameWithoutExtension(W_File(F1_Counter))                                               'ファイル名のみ取得
-                        Q = S
-                        If String.Equals(FIL_NNN, Q, StringComparison.OrdinalIgnoreCase) Then
+                        If String.Equals(FIL_NNN, S, StringComparison.OrdinalIgnoreCase) Then
                             DC_Str = DC_Str + 1
                             ReDim Preserve LISTFILENAME_D(DC_Str - 1)
                             LISTFILENAME_D(DC_Str - 1) = "\" & FOND & "\" & FN
@@ -543,10 +540,7 @@ Public Class 一括作成
         プログレスバー設定3()
         ' Removes the "作成中・・・" line added before the loop. That line is always the last entry, because at
         ' least five lines are added before the loop.
-        Dim itemno As Integer = ListView_ログ.Items.Count - 1
-        Dim item As New ListViewItem
-        item = ListView_ログ.Items.Item(itemno)
-        ListView_ログ.Items.Remove(item)
+        ListView_ログ.Items.RemoveAt(ListView_ログ.Items.Count - 1)
         LIST_MSG(ListView_ログ, "作成OK        : " & DB_Str)
         LIST_MSG(ListView_ログ, "作成OK分割    : " & FC_Str)
         LIST_MSG(ListView_ログ, "作成NG")
@@ -1585,10 +1579,8 @@ Public Class 一括作成
     ' パーセント
     '-------------------------------------------------------------------------------
     Public Function パーセント(ByVal 進歩 As Integer, ByVal 上限 As Integer) As Integer
-        Dim P As Integer
         ' 上限 must not be 0. Halves round away from zero, so 1 of 8 gives 12.5, which becomes 13.
-        P = CInt(Math.Round(100 * (進歩 / 上限), MidpointRounding.AwayFromZero))
-        Return P
+        Return CInt(Math.Round(100 * (進歩 / 上限), MidpointRounding.AwayFromZero))
     End Function
 
     Private Sub ログコピーToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ログコピーToolStripMenuItem.Click
@@ -1608,7 +1600,6 @@ Public Class 一括作成
     Public Sub リストコピー(ByVal listV As ListView, ByVal L_No As Integer)
         ' An empty list leaves the clipboard unchanged.
         If Not listV.Items.Count = 0 Then
-            Dim a As String = ""
             Dim liststring As String = ""
             ' Lists 2 and 3 get a heading and a blank line first. The log (1) is copied as it is,
             ' one row per line.
@@ -1620,11 +1611,9 @@ Public Class 一括作成
                 liststring = ""
             End If
             For Each item As ListViewItem In listV.Items
-                a = item.SubItems(0).Text & vbCrLf
-                liststring = liststring & a
+                liststring = liststring & item.SubItems(0).Text & vbCrLf
             Next
             Clipboard.SetText(liststring)
-            liststring = ""
         End If
     End Sub
 
